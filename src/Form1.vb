@@ -340,7 +340,7 @@ Public Class Form1
                 ' give "..\Bilder\a.jpg". The double-click and context-menu handlers rebuild the
                 ' full path by removing ".." and putting TextBox1.Text in front, so the list must
                 ' be cleared whenever TextBox1 changes.
-                LB.Items.Add(Path.Replace(TextBox1.Text, "..") & "\" & Img(A).ToString)
+                LB.Items.Add(Path.Replace(TextBox1.Text, "..") & "\" & Img(A).Name)
                 My.Application.DoEvents()
                 If bCancel Then
                     LB.Items.Add("Abbruch durch den Benutzer!")
@@ -394,11 +394,11 @@ Public Class Form1
             For A = 0 To LevelArray.Length - 1
 
                 ' ohne System- und Filerecovery-Ordner:
-                If InStr(LevelArray(A).ToString, "$") = 0 Then
+                If InStr(LevelArray(A).Name, "$") = 0 Then
 
                     ' Folder mode stores full paths, unlike the relative "..\" entries of file
                     ' mode.
-                    LB.Items.Add(PathComplete(Path) & LevelArray(A).ToString)
+                    LB.Items.Add(PathComplete(Path) & LevelArray(A).Name)
 
                     Anz += 1
 
