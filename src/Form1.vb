@@ -158,7 +158,7 @@ Public Class Form1
             ListBox1.Visible = True
 
             ' Label1 holds the running count, so Val of it gives the number of entries found.
-            Button2.Enabled = Val(Label1.Text) > 0
+            Button2.Enabled = Val(Label1.Text) > 0 AndAlso Val(Label1.Text) <= 5000
             Button5.Enabled = Val(Label1.Text) > 0
             Me.Cursor = Cursors.Default
 
