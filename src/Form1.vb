@@ -613,7 +613,7 @@ Public Class Form1
     '****************************************************************************
     Private Sub DirListBox1_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DirListBox1.MouseDoubleClick
 
-        Process.Start(Me.TextBox1.Text)
+        OpenDocument(Me.TextBox1.Text)
 
     End Sub
 
@@ -657,7 +657,7 @@ Public Class Form1
         Dim D As String = TextBox1.Text + "" + ListBox1.SelectedItem.replace("..", "")
 
         Try
-            System.Diagnostics.Process.Start(TextBox1.Text + "" + ListBox1.SelectedItem.replace("..", ""))
+            OpenDocument(TextBox1.Text + "" + ListBox1.SelectedItem.replace("..", ""))
         Catch ex As Exception
             MsgBox(ex.Message & vbCrLf & D, , " Fehler")
         End Try
@@ -689,7 +689,7 @@ Public Class Form1
     '****************************************************************************
     Private Sub ZeileÖffnenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ZeileÖffnenToolStripMenuItem.Click
         If ListBox1.SelectedItem Is Nothing Then Exit Sub
-        System.Diagnostics.Process.Start(TextBox1.Text + "" + ListBox1.SelectedItem.replace("..", ""))
+        OpenDocument(TextBox1.Text + "" + ListBox1.SelectedItem.replace("..", ""))
 
     End Sub
 
@@ -801,7 +801,7 @@ Public Class Form1
     '****************************************************************************
     Private Sub TB1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkClickedEventArgs) Handles Tb1.LinkClicked
 
-        Process.Start(e.LinkText)
+        OpenDocument(e.LinkText)
 
     End Sub
 
@@ -913,7 +913,7 @@ Public Class Form1
     '****************************************************************************
     Private Sub KurzanweusToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Kurzanleitung_01.Click
 
-        Process.Start(PathComplete(Application.StartupPath) & "Kurzanleitung für WordPress.pdf")
+        OpenDocument(PathComplete(Application.StartupPath) & "Kurzanleitung für WordPress.pdf")
 
     End Sub
 
@@ -928,6 +928,19 @@ Public Class Form1
     End Function
 
     '****************************************************************************
+    Sub OpenDocument(ByVal D As String)
+
+        ' Mono's Process.Start does not pass a document, folder or address on to the desktop's
+        ' opener, so on Unix the opener is started by name.
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            Process.Start("xdg-open", """" & D & """")
+        Else
+            Process.Start(D)
+        End If
+
+    End Sub
+
+    '****************************************************************************
     Private Sub ContextMenuStrip2_Opening(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles ContextMenuStrip2.Opening
         ' The check runs on every opening, so PDFs added or removed while the program runs are
         ' picked up.
@@ -938,14 +951,14 @@ Public Class Form1
     '****************************************************************************
     Private Sub KurzToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KurzAnleitung_02.Click
 
-        Process.Start(PathComplete(Application.StartupPath) & "Kurzanleitung zum FileFinder.pdf")
+        OpenDocument(PathComplete(Application.StartupPath) & "Kurzanleitung zum FileFinder.pdf")
 
     End Sub
 
     '****************************************************************************
     Private Sub Label4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label4.Click
 
-        Process.Start("http://www.pc-magazin.de/")
+        OpenDocument("http://www.pc-magazin.de/")
 
     End Sub
 
