@@ -801,7 +801,7 @@ Public Class Form1
     '****************************************************************************
     Private Sub TB1_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkClickedEventArgs) Handles Tb1.LinkClicked
 
-        OpenDocument(e.LinkText)
+        Process.Start(e.LinkText)
 
     End Sub
 
