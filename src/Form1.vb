@@ -654,10 +654,11 @@ Public Class Form1
         If ListBox1.SelectedItem Is Nothing Then Exit Sub
 
         ' Example: TextBox1 "C:\Daten" and entry "..\Bilder\a.jpg" give "C:\Daten\Bilder\a.jpg".
-        Dim D As String = TextBox1.Text + "" + ListBox1.SelectedItem.replace("..", "")
+        ' Entries that are full paths already (folder structure, drive searches) are taken as they are.
+        Dim D As String = If(IO.Path.IsPathRooted(ListBox1.SelectedItem), ListBox1.SelectedItem, TextBox1.Text + "" + ListBox1.SelectedItem.replace("..", ""))
 
         Try
-            OpenDocument(TextBox1.Text + "" + ListBox1.SelectedItem.replace("..", ""))
+            OpenDocument(D)
         Catch ex As Exception
             MsgBox(ex.Message & vbCrLf & D, , " Fehler")
         End Try
@@ -682,14 +683,14 @@ Public Class Form1
     Private Sub ZeileKopierenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ZeileKopierenToolStripMenuItem.Click
         Clipboard.Clear()
         If ListBox1.SelectedItem Is Nothing Then Exit Sub
-        Clipboard.SetText(TextBox1.Text + "" + ListBox1.SelectedItem.replace("..", ""))
+        Clipboard.SetText(If(IO.Path.IsPathRooted(ListBox1.SelectedItem), ListBox1.SelectedItem, TextBox1.Text + "" + ListBox1.SelectedItem.replace("..", "")))
 
     End Sub
 
     '****************************************************************************
     Private Sub ZeileÖffnenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ZeileÖffnenToolStripMenuItem.Click
         If ListBox1.SelectedItem Is Nothing Then Exit Sub
-        OpenDocument(TextBox1.Text + "" + ListBox1.SelectedItem.replace("..", ""))
+        OpenDocument(If(IO.Path.IsPathRooted(ListBox1.SelectedItem), ListBox1.SelectedItem, TextBox1.Text + "" + ListBox1.SelectedItem.replace("..", "")))
 
     End Sub
 

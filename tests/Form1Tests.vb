@@ -246,7 +246,7 @@ Public Class Form1Tests
     Public Sub Job12_CopyOneEntrysFullPath()
         OnUiThread(
             Sub(F)
-                Dim Root As String = NewTree("a.txt")
+                Dim Root As String = NewTree("a.txt", "sub/")
                 F.DirListBox1.Path = Root
                 F.Button1.PerformClick()
                 F.ListBox1.SelectedIndex = 0
@@ -255,6 +255,12 @@ Public Class Form1Tests
                 F.ListBox1.SelectedIndex = -1
                 F.ZeileKopierenToolStripMenuItem.PerformClick()
                 Assert.False(Clipboard.ContainsText())
+                ' A folder-structure entry is a full path already.
+                F.RadioButton6.Checked = True
+                F.Button1.PerformClick()
+                F.ListBox1.SelectedIndex = 0
+                F.ZeileKopierenToolStripMenuItem.PerformClick()
+                Assert.Equal(Root & "\sub", Clipboard.GetText())
             End Sub)
     End Sub
 
@@ -269,6 +275,13 @@ Public Class Form1Tests
                 Dim Opened As Func(Of String) = OpenerLog()
                 Raise(F, "ListBox1_MouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0))
                 Assert.Equal(Root & Sep & "sub\b.txt", Opened())
+                ' A folder-structure entry is a full path already.
+                F.RadioButton6.Checked = True
+                F.Button1.PerformClick()
+                F.ListBox1.SelectedIndex = 0
+                Opened = OpenerLog()
+                Raise(F, "ListBox1_MouseDoubleClick", New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0))
+                Assert.Equal(Root & "\sub", Opened())
             End Sub)
     End Sub
 
