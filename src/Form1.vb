@@ -247,14 +247,13 @@ Public Class Form1
                                 Case RadioButton3.Checked     'Harddisks
 
                                     If d.DriveType = DriveType.Fixed Then
-                                        ' IncludeSubDirs is False here, so for each drive only the
-                                        ' files in its root folder are listed.
-                                        FindFiles(d.Name, ListBox1, ComboBox1.Text, False)
+                                        ' FindFiles with True walks the whole tree of each drive.
+                                        FindFiles(d.Name, ListBox1, ComboBox1.Text, True)
                                     End If
 
                                 Case Else         'alle Laufwerke
 
-                                    FindFiles(d.Name, ListBox1, ComboBox1.Text, False)
+                                    FindFiles(d.Name, ListBox1, ComboBox1.Text, True)
 
                             End Select
 
@@ -550,9 +549,8 @@ Public Class Form1
         Try
             DirListBox1.Path = DriveListBox1.Drive
             If RadioButton2.Checked Then
-                ' Only the first two characters of the Drive string are kept, the drive letter and
-                ' the colon.
-                TextBox1.Text = DriveListBox1.Drive.Substring(0, 2)
+                ' The drive letter and the colon from the Drive string, and a backslash for the root.
+                TextBox1.Text = DriveListBox1.Drive.Substring(0, 2) & "\"
             End If
         Catch ex As Exception
             MsgBox(ex.Message)
