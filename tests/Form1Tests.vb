@@ -82,7 +82,7 @@ Public Class Form1Tests
     Private Shared ReadOnly Sep As String = Path.DirectorySeparatorChar
 
     <Fact>
-    Public Sub Job01_Start()
+    Public Sub StartShowsTheMainWindow()
         OnUiThread(
             Sub(F)
                 Assert.Equal("garnedor-mini-filefinder - " & ChrW(169) & " 2013/2015 M. Mustermann", F.Text)
@@ -93,7 +93,7 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub Job02_BrowseFolders()
+    Public Sub BrowseFolders()
         OnUiThread(
             Sub(F)
                 Dim Root As String = NewTree("sub/")
@@ -110,7 +110,7 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub Job02_UnreadableDriveKeepsTheFolder()
+    Public Sub UnreadableDriveKeepsTheFolder()
         OnUiThread(
             Sub(F)
                 Dim Root As String = NewTree()
@@ -124,7 +124,7 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub Job03_OpenTheFolder()
+    Public Sub OpenTheFolder()
         OnUiThread(
             Sub(F)
                 Dim Opened As Func(Of String) = OpenerLog()
@@ -134,7 +134,7 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub Job04_FindFiles()
+    Public Sub FindFiles()
         OnUiThread(
             Sub(F)
                 F.DirListBox1.Path = NewTree("a.txt", "b.log", "sub/", "sub/c.txt")
@@ -147,7 +147,7 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub Job05_ReadTheFolderStructure()
+    Public Sub ReadTheFolderStructure()
         OnUiThread(
             Sub(F)
                 Dim Root As String = NewTree("sub/", "sub/deep/", "x$y/")
@@ -160,7 +160,7 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub Job06_StopASearch()
+    Public Sub StopASearch()
         OnUiThread(
             Sub(F)
                 F.DirListBox1.Path = NewTree("a.txt", "b.txt", "c.txt")
@@ -174,7 +174,7 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub Job07_SwitchMode()
+    Public Sub SwitchMode()
         OnUiThread(
             Sub(F)
                 F.ListBox1.Items.Add("..\a.txt")
@@ -187,7 +187,7 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub Job08_ClearTheList()
+    Public Sub ClearTheList()
         OnUiThread(
             Sub(F)
                 F.ListBox1.Items.Add("..\a.txt")
@@ -200,7 +200,7 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub Job09_CopyTheResults()
+    Public Sub CopyTheResults()
         OnUiThread(
             Sub(F)
                 F.ListBox1.Items.AddRange({"..\a.txt", "..\b.txt"})
@@ -215,7 +215,7 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub Job10_SaveTheResults()
+    Public Sub SaveTheResults()
         OnUiThread(
             Sub(F)
                 Dim Target As String = Path.Combine(NewTree("old.txt"), "old.txt")
@@ -228,7 +228,7 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub Job11_SaveTheResultsWithHeader()
+    Public Sub SaveTheResultsWithHeader()
         OnUiThread(
             Sub(F)
                 Dim Target As String = Path.Combine(NewTree(), "list.txt")
@@ -243,7 +243,7 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub Job12_CopyOneEntrysFullPath()
+    Public Sub CopyOneEntrysFullPath()
         OnUiThread(
             Sub(F)
                 Dim Root As String = NewTree("a.txt", "sub/")
@@ -265,7 +265,7 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub Job13_OpenOneEntry()
+    Public Sub OpenOneEntry()
         OnUiThread(
             Sub(F)
                 Dim Root As String = NewTree("sub/", "sub/b.txt")
@@ -286,7 +286,7 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub Job14_CompareTwoFolders()
+    Public Sub CompareTwoFolders()
         OnUiThread(
             Sub(F)
                 Dim A As String = NewTree("a.txt")
@@ -316,7 +316,7 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub Job15_InfoBox()
+    Public Sub InfoBox()
         OnUiThread(
             Sub(F)
                 Dim Info As RichTextBox = F.Controls.OfType(Of RichTextBox).Single()
@@ -335,7 +335,7 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub Job16_ShortGuides()
+    Public Sub ShortGuides()
         OnUiThread(
             Sub(F)
                 Dim Guide As String = "Kurzanleitung zum FileFinder.pdf"
@@ -354,7 +354,7 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub Job17_Homepage()
+    Public Sub Homepage()
         OnUiThread(
             Sub(F)
                 Dim Opened As Func(Of String) = OpenerLog()
@@ -364,7 +364,7 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
-    Public Sub Job18_Quit()
+    Public Sub Quit()
         OnUiThread(
             Sub(F)
                 F.Btn_INfo.PerformClick()
