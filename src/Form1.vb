@@ -119,8 +119,6 @@ Public Class Form1
 
             .SetToolTip(Panel2, "Files oder Directories wählen")
 
-            Dim str As String = ""
-
             ' This replaces the tooltip text set in the designer.
             If System.IO.File.Exists("Kurzanleitung zum FileFinder.pdf") _
                 Or System.IO.File.Exists("Kurzanleitung für WordPress.pdf") Then
@@ -388,7 +386,6 @@ Public Class Form1
 
         Try
             LevelArray = FS.GetDirectories
-            Dim LevelImgArray As IO.DirectoryInfo() = FS.GetDirectories("*")
 
             For A = 0 To LevelArray.Length - 1
 
