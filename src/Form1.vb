@@ -189,7 +189,7 @@ Public Class Form1
                 ' Label1's back color chooses the target side of Form2: yellow fills ListBox1 and
                 ' Label3, anything else fills ListBox2 and Label4. Focus then moves to the other
                 ' side's label.
-                If True = (.Label1.BackColor = Color.Yellow) Then
+                If .Label1.BackColor = Color.Yellow Then
                     .Label1.Text = TextBox1.Text
                     .ListBox1.Items.Clear()
                     .ListBox1.Items.AddRange(ListBox1.Items)
@@ -650,7 +650,7 @@ Public Class Form1
 
         ' Example: TextBox1 "C:\Daten" and entry "..\Bilder\a.jpg" give "C:\Daten\Bilder\a.jpg".
         ' Entries that are full paths already (folder structure, drive searches) are taken as they are.
-        Dim D As String = If(IO.Path.IsPathRooted(ListBox1.SelectedItem), ListBox1.SelectedItem, TextBox1.Text + "" + ListBox1.SelectedItem.replace("..", ""))
+        Dim D As String = If(IO.Path.IsPathRooted(ListBox1.SelectedItem), ListBox1.SelectedItem, TextBox1.Text & ListBox1.SelectedItem.replace("..", ""))
 
         Try
             OpenDocument(D)
@@ -678,14 +678,14 @@ Public Class Form1
     Private Sub ZeileKopierenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ZeileKopierenToolStripMenuItem.Click
         Clipboard.Clear()
         If ListBox1.SelectedItem Is Nothing Then Exit Sub
-        Clipboard.SetText(If(IO.Path.IsPathRooted(ListBox1.SelectedItem), ListBox1.SelectedItem, TextBox1.Text + "" + ListBox1.SelectedItem.replace("..", "")))
+        Clipboard.SetText(If(IO.Path.IsPathRooted(ListBox1.SelectedItem), ListBox1.SelectedItem, TextBox1.Text & ListBox1.SelectedItem.replace("..", "")))
 
     End Sub
 
     '****************************************************************************
     Private Sub ZeileÖffnenToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ZeileÖffnenToolStripMenuItem.Click
         If ListBox1.SelectedItem Is Nothing Then Exit Sub
-        OpenDocument(If(IO.Path.IsPathRooted(ListBox1.SelectedItem), ListBox1.SelectedItem, TextBox1.Text + "" + ListBox1.SelectedItem.replace("..", "")))
+        OpenDocument(If(IO.Path.IsPathRooted(ListBox1.SelectedItem), ListBox1.SelectedItem, TextBox1.Text & ListBox1.SelectedItem.replace("..", "")))
 
     End Sub
 
