@@ -19,12 +19,12 @@ Public Class Form1
     Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         ' DefaultButton2 makes No the default, so pressing Enter does not quit.
-        Dim rStr As Microsoft.VisualBasic.MsgBoxResult = MsgBox("Programm " & vbCrLf & Caption.ToUpper & _
+        Dim Answer As Microsoft.VisualBasic.MsgBoxResult = MsgBox("Programm " & vbCrLf & Caption.ToUpper & _
                       vbCrLf & "beenden?", _
                       MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2, _
                       "Programmende")
 
-        If rStr = MsgBoxResult.No Then
+        If Answer = MsgBoxResult.No Then
             e.Cancel = True
         End If
 
@@ -310,7 +310,7 @@ Public Class Form1
         ' touching the disk.
         If bCancel Then Exit Sub
 
-        Dim Img As IO.FileInfo()
+        Dim Files As IO.FileInfo()
 
         Dim SubDir As IO.DirectoryInfo
         Dim FS As IO.DirectoryInfo
@@ -327,17 +327,17 @@ Public Class Form1
             ' Only the top level is read here; subfolders are walked by the recursion below. An
             ' unreadable folder then loses only its own files, and its subfolders are still tried
             ' in the second Try.
-            Img = FS.GetFiles(Ext, IO.SearchOption.TopDirectoryOnly)
+            Files = FS.GetFiles(Ext, IO.SearchOption.TopDirectoryOnly)
 
             ' DoEvents for each file lets a Stop click through. The cancel message line is added
             ' without being counted.
-            For A = 0 To Img.Length - 1
+            For A = 0 To Files.Length - 1
                 ' Entries store the path relative to the search root, with the root replaced by
                 ' "..". For example, root "C:\Daten", folder "C:\Daten\Bilder" and file "a.jpg"
                 ' give "..\Bilder\a.jpg". The double-click and context-menu handlers rebuild the
                 ' full path by removing ".." and putting TextBox1.Text in front, so the list must
                 ' be cleared whenever TextBox1 changes.
-                LB.Items.Add(Path.Replace(TextBox1.Text, "..") & "\" & Img(A).Name)
+                LB.Items.Add(Path.Replace(TextBox1.Text, "..") & "\" & Files(A).Name)
                 My.Application.DoEvents()
                 If bCancel Then
                     LB.Items.Add("Abbruch durch den Benutzer!")
@@ -907,7 +907,7 @@ Public Class Form1
     End Sub
 
     '****************************************************************************
-    Private Sub KurzanweusToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Kurzanleitung_01.Click
+    Private Sub Kurzanleitung_01_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Kurzanleitung_01.Click
 
         OpenDocument(PathComplete(Application.StartupPath) & "Kurzanleitung für WordPress.pdf")
 
@@ -945,7 +945,7 @@ Public Class Form1
     End Sub
 
     '****************************************************************************
-    Private Sub KurzToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KurzAnleitung_02.Click
+    Private Sub KurzAnleitung_02_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KurzAnleitung_02.Click
 
         OpenDocument(PathComplete(Application.StartupPath) & "Kurzanleitung zum FileFinder.pdf")
 
