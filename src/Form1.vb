@@ -743,18 +743,12 @@ Public Class Form1
 
             Dim DR As DialogResult = .ShowDialog()
 
-            ' This local hides the field FN, so the field keeps the name last chosen in
-            ' SuchToolStripMenuItem_Click.
-            Dim FN As String
-
             If (DR = Windows.Forms.DialogResult.Cancel) Then
                 ' da ging anscheinend was schief
             Else
                 ' nun wurde ein OK ausgelöst und der
                 ' Dateiname ausgelesen
-                FN = .FileName
-
-                SaveListBoxLines(FN, ListBox1)
+                SaveListBoxLines(.FileName, ListBox1)
 
             End If
 
